@@ -64,8 +64,8 @@ Public Class index
 
     Private Sub QP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles QP.Click
         If FormBorderStyle = FormBorderStyle.None Then
-            FormBorderStyle = FormBorderStyle.Sizable
             WindowState = FormWindowState.Normal
+            FormBorderStyle = FormBorderStyle.Sizable
         Else
             FormBorderStyle = FormBorderStyle.None
             WindowState = FormWindowState.Maximized
