@@ -64,8 +64,11 @@ Namespace AxShockwaveFlashObjects
                     Dim i = 0
                     While i < body.Length AndAlso body(i) <> 0
                         Dim action = body(i), size = 0
-                        If action >= &H80 Then size = BitConverter.ToUInt16(body, i + 1)
-                        i += If(action >= &H80, 3, 1)
+                        i += 1
+                        If action >= &H80 Then
+                            size = BitConverter.ToUInt16(body, i)
+                            i += 2
+                        End If
                         If action = &H83 Then ' ActionGetURL: URL and target, each ending in a zero byte
                             Dim strings = System.Text.Encoding.UTF8.GetString(body, i, size).Split(ChrW(0))
                             If strings(0).StartsWith("FSCommand:", StringComparison.Ordinal) Then
