@@ -45,14 +45,17 @@ Module xianshifangshi
                 Case "fullscreen"
                     index.QP.PerformClick()
                 Case "showmenu"
-                    index.flash1.Menu = False
+                    index.flash1.Menu = (e.args.ToLower = "true")
                 Case "allowscale"
                     If index.F1b1 = False Then
                         index.xsfs.PerformClick()
                     End If
                 Case "exec"
                     Try
-                        Process.Start(e.args)
+                        '只运行Flash文件所在文件夹下fscommand文件夹中的程序
+                        Dim mulu = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(index.dangqian), "fscommand")) & Path.DirectorySeparatorChar
+                        Dim chengxu = Path.GetFullPath(Path.Combine(mulu, e.args))
+                        If chengxu.StartsWith(mulu) Then Process.Start(chengxu)
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "错误", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
@@ -72,7 +75,7 @@ Module xianshifangshi
             index.flash1.Height = 500
         End Try
         If index.CF2.Panel1.Width > index.flash1.Width Then
-            index.flash1.Left = (index.CF.Panel1.Width - index.flash1.Width) \ 2
+            index.flash1.Left = (index.CF2.Panel1.Width - index.flash1.Width) \ 2
         ElseIf index.CF2.Panel1.Width < index.flash1.Width Then
             index.Width = index.Width + index.flash1.Width - index.CF2.Panel1.Width
         End If

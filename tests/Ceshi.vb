@@ -20,7 +20,7 @@ Public MustInherit Class Ceshi
     End Sub
 
     '最小的swf：文件头、帧尺寸（16位坐标）、可选含FSCommand的DoAction标签、End标签
-    Protected Function Swf(ByVal ming As String, ByVal kuan As Integer, ByVal gao As Integer, Optional ByVal fscommand As String = Nothing) As String
+    Protected Function Swf(ByVal ming As String, ByVal kuan As Integer, ByVal gao As Integer, Optional ByVal fscommand As String = Nothing, Optional ByVal canshu As String = "true") As String
         Dim wei = "10000"
         For Each zhi In {0, kuan * 20, 0, gao * 20}
             wei &= Convert.ToString(zhi, 2).PadLeft(16, "0"c)
@@ -31,7 +31,7 @@ Public MustInherit Class Ceshi
         Next
         shuju.AddRange({0, 12, 1, 0})
         If fscommand IsNot Nothing Then
-            Dim url = Text.Encoding.ASCII.GetBytes("FSCommand:" & fscommand & ChrW(0) & "true" & ChrW(0))
+            Dim url = Text.Encoding.ASCII.GetBytes("FSCommand:" & fscommand & ChrW(0) & canshu & ChrW(0))
             shuju.AddRange({CByte(url.Length + 4), 3, &H83, CByte(url.Length), 0})
             shuju.AddRange(url)
             shuju.Add(0)

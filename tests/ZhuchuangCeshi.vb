@@ -65,4 +65,20 @@ Public Class ZhuchuangCeshi
         Dengdai()
         Assert.Equal(FormBorderStyle.None, zhuchuang.FormBorderStyle)
     End Sub
+
+    <Fact>
+    Public Sub FSCommand_ExecZhiYunxingFscommandMuluNei()
+        Dim jiaoben = Path.Combine(mulu, "x.sh"), nei = Directory.CreateDirectory(Path.Combine(mulu, "fscommand")).FullName & "/x.sh"
+        File.WriteAllText(jiaoben, "#!/bin/sh" & vbLf & "touch $0.ran")
+        File.Copy(jiaoben, nei)
+        Process.Start("chmod", "+x " & jiaoben & " " & nei).WaitForExit()
+        zhuchuang.YXFSCommand = True
+        zhuchuang.Show()
+        zhuchuang.dakai(Swf("a.swf", 100, 100, "exec", jiaoben))
+        Dengdai()
+        Assert.False(Threading.SpinWait.SpinUntil(Function() File.Exists(jiaoben & ".ran"), 1000))
+        zhuchuang.dakai(Swf("b.swf", 100, 100, "exec", "x.sh"))
+        Dengdai()
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(nei & ".ran"), 5000))
+    End Sub
 End Class
