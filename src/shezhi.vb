@@ -10,7 +10,7 @@ Public Class shezhi
         zairuts.Checked = index.zairuts
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles quxiao.Click
+    Private Sub quxiao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles quxiao.Click
         Me.Close()
     End Sub
 
