@@ -4,8 +4,7 @@ Public Class index
     Public PBLink As Boolean
     Public YXFSCommand As Boolean
     Public zairuts As Boolean
-    '填充模式（xianshi1）时为True，原始大小（xianshi2）时为False
-    Public F1b1 As Boolean = True
+    Public tianchongmoshi As Boolean = True
     '当前播放的Flash文件
     Public dangqian As String = ""
     Public flash1 As AxShockwaveFlashObjects.AxShockwaveFlash
@@ -38,7 +37,7 @@ Public Class index
     Private Sub bofang(ByVal pathx As String)
         '旧的Flash控件释放时即从CF2.Panel1中移除
         flash1?.Dispose()
-        If F1b1 Then
+        If tianchongmoshi Then
             xianshi1(pathx)
         Else
             xianshi2(pathx)
@@ -58,7 +57,7 @@ Public Class index
     End Sub
 
     Private Sub xsfs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles xsfs.Click
-        F1b1 = Not F1b1
+        tianchongmoshi = Not tianchongmoshi
         If dangqian <> "" Then bofang(dangqian)
     End Sub
 

@@ -47,7 +47,7 @@ Module xianshifangshi
                 Case "showmenu"
                     index.flash1.Menu = (e.args.ToLower = "true")
                 Case "allowscale"
-                    If index.F1b1 = False Then
+                    If index.tianchongmoshi = False Then
                         index.xsfs.PerformClick()
                     End If
                 Case "exec"

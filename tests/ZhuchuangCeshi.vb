@@ -46,7 +46,7 @@ Public Class ZhuchuangCeshi
         Dim jiu = zhuchuang.flash1
         zhuchuang.xsfs.PerformClick()
         Assert.True(jiu.IsDisposed)
-        Assert.False(zhuchuang.F1b1)
+        Assert.False(zhuchuang.tianchongmoshi)
         Assert.Equal(New Size(320, 240), zhuchuang.flash1.Size)
         Assert.Same(zhuchuang.flash1, zhuchuang.CF2.Panel1.Controls.Cast(Of Control)().Single())
         zhuchuang.XYG.PerformClick()
