@@ -38,9 +38,9 @@ Public Class index
         '旧的Flash控件释放时即从CF2.Panel1中移除
         flash1?.Dispose()
         If tianchongmoshi Then
-            xianshi1(pathx)
+            tianchong(pathx)
         Else
-            xianshi2(pathx)
+            yuanshidaxiao(pathx)
         End If
     End Sub
 

@@ -2,7 +2,7 @@ Imports FlashInfo
 
 Module xianshifangshi
 
-    Public Sub xianshi1(ByVal pathx As String)
+    Public Sub tianchong(ByVal pathx As String)
         Dim flash = New AxShockwaveFlashObjects.AxShockwaveFlash
         AddHandler flash.FSCommand, AddressOf flash_FSCommand
         index.flash1 = flash
@@ -20,7 +20,7 @@ Module xianshifangshi
         index.dangqian = pathx
     End Sub
 
-    Public Sub xianshi2(ByVal pathx As String)
+    Public Sub yuanshidaxiao(ByVal pathx As String)
         Dim flash = New AxShockwaveFlashObjects.AxShockwaveFlash
         AddHandler flash.FSCommand, AddressOf flash_FSCommand
         index.flash1 = flash
